@@ -81,9 +81,11 @@ case "${1:-}" in
     start_database
     start_site 8081
     trap 'stop_site 8081' EXIT
-    runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
-    SITE_URL=http://127.0.0.1:8081/ mono "$runner" tests/bin/Tests.dll -noappdomain | tee /tmp/procedure-marking-8081/tests.log
-    awk '/Total:/ { gsub(",", ""); print $4 - $8 - $6 " passed, " $8 + $6 " failed" }' /tmp/procedure-marking-8081/tests.log
+    runner=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+    status=0
+    SITE_URL=http://127.0.0.1:8081/ mono "$runner" tests/bin/Tests.dll | tee /tmp/procedure-marking-8081/tests.log || status=$?
+    awk '/Total:/ { gsub(",", ""); print $3 - $5 - $7 - $9 " passed, " $5 + $7 " failed, " $9 " skipped" }' /tmp/procedure-marking-8081/tests.log
+    exit $status
     ;;
   start)
     install_missing
