@@ -6,7 +6,6 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 root=$(pwd)
-export MONO_IOMAP=all
 
 install_missing() {
   local missing=()
