@@ -42,20 +42,20 @@ Public Module TestData
     End Function
 
     ''' <summary>Now, to the second, as the schedule stores it.</summary>
-    Public Function Now() As DateTime
+    Public Function NowToTheSecond() As DateTime
         Dim time As DateTime = DateTime.Now
         Return time.AddTicks(-(time.Ticks Mod TimeSpan.TicksPerSecond))
     End Function
 
     ''' <summary>A time today that has already come.</summary>
     Public Function DueToday() As DateTime
-        Dim time As DateTime = Now().AddMinutes(-10)
+        Dim time As DateTime = NowToTheSecond().AddMinutes(-10)
         Return If(time < DateTime.Today, DateTime.Today, time)
     End Function
 
     ''' <summary>A time today that has not come yet.</summary>
     Public Function LaterToday() As DateTime
-        Dim time As DateTime = Now().AddMinutes(10)
+        Dim time As DateTime = NowToTheSecond().AddMinutes(10)
         Return If(time >= DateTime.Today.AddDays(1), DateTime.Today.AddDays(1).AddSeconds(-1), time)
     End Function
 
