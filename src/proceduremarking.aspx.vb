@@ -155,7 +155,7 @@ Partial Class NS_ProcedureMarking
         End If
 
         'save marking
-        MarkToSave()
+        If Not MarkToSave() Then Exit Sub
 
         hdnPageSaveState.Value = ""
 
@@ -210,6 +210,7 @@ Partial Class NS_ProcedureMarking
                         ifDateValid = generalFun.ConvertToDate(altTime, procedureMarking.GivenTime, "dd/MM/yyyy hh:mm:ss tt")
 
                         If ifDateValid = False Then
+                            generalFun.RunScript(Me, "ShowError('Warning','Invalid Given Time')", False)
                             Return False
 
                         End If
@@ -236,6 +237,7 @@ Partial Class NS_ProcedureMarking
             End If
 
         Catch ex As Exception
+            generalFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex)
             generalFun.RunScript(Me, "ShowError('Error','Error While Save')", False) '' Error While Save
             Return False
         End Try

@@ -1084,7 +1084,7 @@ Namespace ASP
             Dim __ctrl As New Image()
             __ctrl.TemplateControl = Me
             __ctrl.ApplyStyleSheetSkin(Me)
-            __ctrl.ImageUrl = "../Img/Cute-Ball-Go-icon.png"
+            __ctrl.ImageUrl = "../Img/ConfirmGreen.png"
             CType(__ctrl, IAttributeAccessor).SetAttribute("Style", "padding: 2px; width: 21px; height: 21px; border: none")
             CType(__ctrl, IAttributeAccessor).SetAttribute("class", "Legend Priority")
             Return __ctrl
