@@ -42,29 +42,28 @@ Partial Class NS_ProcedureMarking
 
         Try
             Dim proceduremarkingBLL As New ProcedureScheduleBLL
-            Dim drugScheduled As New DataTable
-            drugScheduled = proceduremarkingBLL.GetProcedureScheduledList(Request("IpNo").ToString.Trim, _filter)
+            Dim scheduledProcedures As DataTable = proceduremarkingBLL.GetProcedureScheduledList(Request("IpNo").ToString.Trim, _filter)
             Dim newRow As DataRow
-            If drugScheduled.Rows.Count > 0 Then
-                For Each dr_drugschedule As DataRow In drugScheduled.Rows
+            If scheduledProcedures.Rows.Count > 0 Then
+                For Each scheduledRow As DataRow In scheduledProcedures.Rows
                     newRow = dt.NewRow()
-                    newRow("RowSlno") = dr_drugschedule("RowSlno")
-                    newRow("PNC_SLNO") = dr_drugschedule("PNC_SLNO")
-                    newRow("PND_DATE") = dr_drugschedule("PND_DATE")
-                    newRow("IP_NO") = dr_drugschedule("IP_NO")
-                    newRow("PD_CODE") = dr_drugschedule("PD_CODE")
-                    newRow("FM_CODE") = dr_drugschedule("FM_CODE")
-                    newRow("PTD_DATETIME") = dr_drugschedule("PTD_DATETIME")
-                    newRow("PDC_DESC") = dr_drugschedule("PDC_DESC")
-                    newRow("FMC_DESC") = dr_drugschedule("FMC_DESC")
-                    newRow("PNN_DAYS") = dr_drugschedule("PNN_DAYS")
+                    newRow("RowSlno") = scheduledRow("RowSlno")
+                    newRow("PNC_SLNO") = scheduledRow("PNC_SLNO")
+                    newRow("PND_DATE") = scheduledRow("PND_DATE")
+                    newRow("IP_NO") = scheduledRow("IP_NO")
+                    newRow("PD_CODE") = scheduledRow("PD_CODE")
+                    newRow("FM_CODE") = scheduledRow("FM_CODE")
+                    newRow("PTD_DATETIME") = scheduledRow("PTD_DATETIME")
+                    newRow("PDC_DESC") = scheduledRow("PDC_DESC")
+                    newRow("FMC_DESC") = scheduledRow("FMC_DESC")
+                    newRow("PNN_DAYS") = scheduledRow("PNN_DAYS")
                     newRow("chkRemarkChange") = "N"
-                    newRow("PNC_GIVEN") = dr_drugschedule("PNC_GIVEN")
-                    newRow("GIVENTIME") = dr_drugschedule("GIVENTIME")
-                    newRow("GIVENTIME24") = dr_drugschedule("GIVENTIME24")
-                    newRow("PNC_GIVENREMARKS") = dr_drugschedule("PNC_GIVENREMARKS")
-                    If Not IsDBNull(dr_drugschedule("PNC_GIVENREMARKS")) Then
-                        newRow("PNC_GIVENREMARKS") = dr_drugschedule("PNC_GIVENREMARKS")
+                    newRow("PNC_GIVEN") = scheduledRow("PNC_GIVEN")
+                    newRow("GIVENTIME") = scheduledRow("GIVENTIME")
+                    newRow("GIVENTIME24") = scheduledRow("GIVENTIME24")
+                    newRow("PNC_GIVENREMARKS") = scheduledRow("PNC_GIVENREMARKS")
+                    If Not IsDBNull(scheduledRow("PNC_GIVENREMARKS")) Then
+                        newRow("PNC_GIVENREMARKS") = scheduledRow("PNC_GIVENREMARKS")
                     Else
                         newRow("PNC_GIVENREMARKS") = DBNull.Value
 
@@ -74,11 +73,8 @@ Partial Class NS_ProcedureMarking
 
                 rptr_ProcMarking.DataSource = dt
                 rptr_ProcMarking.DataBind()
-                Dim strDrugDateFormat As String = ""
                 Dim minTime As DateTime
                 _genFun.ConvertToDate(dt.Rows(dt.Rows.Count - 1)("PND_DATE"), minTime, "dd/MM/yyyy hh:mm:ss tt")
-
-                strDrugDateFormat = "dd/MM/yyyy hh:mm:ss tt"
                 If _filter = "ALLREQUEST" Then
                     For i As Integer = 0 To rptr_ProcMarking.Items.Count - 1 Step 1
                         Dim ListingEdit As ImageButton
