@@ -244,7 +244,6 @@ Partial Class NS_ProcedureMarking
         Try
             Dim dt As New DataTable
             Dim generalFun As New GenFunction
-            Dim drugMarkingBLL As New DrugBLL
             dt.Columns.Add("RowSlno")
             dt.Columns.Add("PNC_SLNO")
             dt.Columns.Add("PR_SLNO")
