@@ -288,15 +288,14 @@ Partial Class NS_ProcedureMarking
 
                         If e.CommandArgument = (CType(rptr_ProcMarking.Items(i).FindControl("hdnSlno"), HtmlInputHidden)).Value Then
                             If (CType(rptr_ProcMarking.Items(i).FindControl("hdnGiven"), HtmlInputHidden)).Value = "Y" Then
-                                Dim currentTime As DateTime = CDate(DateTime.Now.ToString("hh:mm:ss tt", CultureInfo.InvariantCulture))
-                                Dim drugScheduledTime As String = (CType(rptr_ProcMarking.Items(i).FindControl("hdnProcTime"), HtmlInputHidden)).Value
+                                Dim scheduledTimeText As String = (CType(rptr_ProcMarking.Items(i).FindControl("hdnProcTime"), HtmlInputHidden)).Value
 
-                                Dim currentTime1 As DateTime = DateTime.ParseExact(DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture), "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
+                                Dim currentTime As DateTime = DateTime.ParseExact(DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture), "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
 
-                                Dim drugScheduledTime1 As DateTime = DateTime.ParseExact(drugScheduledTime, "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
+                                Dim scheduledTime As DateTime = DateTime.ParseExact(scheduledTimeText, "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
 
-                                If (drugScheduledTime1 < currentTime1) Then
-                                    'currentTime > drugScheduledTime
+                                If (scheduledTime < currentTime) Then
+                                    'currentTime > scheduledTime
                                     newRow("GivenTime") = ""
                                     newRow("GivenTime24") = ""
                                     newRow("PNC_GIVEN") = "N"
@@ -308,13 +307,12 @@ Partial Class NS_ProcedureMarking
                             Else
 
 
-                                Dim drugScheduledTime As String = (CType(rptr_ProcMarking.Items(i).FindControl("hdnProcTime"), HtmlInputHidden)).Value
-                                Dim drugScheduledTime1 As DateTime = DateTime.ParseExact(drugScheduledTime, "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
+                                Dim scheduledTimeText As String = (CType(rptr_ProcMarking.Items(i).FindControl("hdnProcTime"), HtmlInputHidden)).Value
+                                Dim scheduledTime As DateTime = DateTime.ParseExact(scheduledTimeText, "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
                                 Dim currentDate As DateTime = DateTime.ParseExact(DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture), "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
-                                Dim scheduleDate As String
 
 
-                                If (drugScheduledTime1 >= currentDate) Then
+                                If (scheduledTime >= currentDate) Then
                                     generalFun.RunScript(Me, "ShowError('Error','Permission Denied, Marking Done Before Scheduled Time');", False)
                                     newRow("GivenTime") = (CType(rptr_ProcMarking.Items(i).FindControl("hdnGivenTime"), HtmlInputHidden)).Value
                                     newRow("GivenTime24") = (CType(rptr_ProcMarking.Items(i).FindControl("hdnGivenTime24"), HtmlInputHidden)).Value
@@ -323,14 +321,13 @@ Partial Class NS_ProcedureMarking
                                 Else
 
                                     If Not String.IsNullOrEmpty((CType(rptr_ProcMarking.Items(i).FindControl("txtGivenTime"), HtmlInputText)).Value) Then
-                                        scheduleDate = drugScheduledTime1.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
                                         Dim altTime As String
                                         altTime = (CType(rptr_ProcMarking.Items(i).FindControl("hdnAltTime"), HtmlInputHidden)).Value
-                                        Dim drugAltTime1 As DateTime = DateTime.ParseExact(altTime, "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
+                                        Dim altGivenTime As DateTime = DateTime.ParseExact(altTime, "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
 
 
-                                        If drugScheduledTime1 < drugAltTime1 Then
-                                            newRow("GivenTime24") = drugAltTime1.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture)
+                                        If scheduledTime < altGivenTime Then
+                                            newRow("GivenTime24") = altGivenTime.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture)
                                             newRow("GivenTime") = (CType(rptr_ProcMarking.Items(i).FindControl("hdnAltTime"), HtmlInputHidden)).Value
                                             newRow("PNC_GIVEN") = "Y"
                                         Else
@@ -342,10 +339,8 @@ Partial Class NS_ProcedureMarking
                                         End If
 
                                     Else
-                                        Dim drugSchTime1 As String = (CType(rptr_ProcMarking.Items(i).FindControl("hdnProcTime"), HtmlInputHidden)).Value
-                                        Dim drugSchTime As DateTime = DateTime.ParseExact(drugScheduledTime, "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
-                                        newRow("GivenTime") = drugSchTime.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
-                                        newRow("GivenTime24") = drugSchTime.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture)
+                                        newRow("GivenTime") = scheduledTime.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
+                                        newRow("GivenTime24") = scheduledTime.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture)
                                         newRow("PNC_GIVEN") = "Y"
                                     End If
                                 End If
